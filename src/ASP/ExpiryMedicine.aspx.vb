@@ -11,6 +11,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()> _
 Public Class pharmacy_expirymedicine_aspx
     Inherits Global.Pharmacy_ExpiryMedicine
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
@@ -165,7 +166,7 @@ Public Class pharmacy_expirymedicine_aspx
         __ctrl.TemplateControl = Me
         __ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control3))
         __ctrl.ID = "Updatepanel_Master1"
-        CType(__ctrl, IAttributeAccessor).SetAttribute("style", "margin-top: 4px;")
+        TryCast(CObj(__ctrl), IAttributeAccessor)?.SetAttribute("style", "margin-top: 4px;")
         Return __ctrl
     End Function
 
