@@ -17,7 +17,7 @@ database() {
     as_postgres "CREATE ROLE pharmacy LOGIN PASSWORD 'pharmacy'"
   as_postgres "SELECT 1 FROM pg_database WHERE datname = 'pharmacy'" | grep -q 1 ||
     as_postgres "CREATE DATABASE pharmacy OWNER pharmacy"
-  PGPASSWORD=pharmacy psql -q -h 127.0.0.1 -U pharmacy -d pharmacy -f src/App_Data/schema.sql
+  PGPASSWORD=pharmacy PGOPTIONS=--client-min-messages=warning psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U pharmacy -d pharmacy -f src/App_Data/schema.sql
 }
 
 serve() {
