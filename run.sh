@@ -6,7 +6,6 @@ cd "$(dirname "$0")"
 root=$PWD
 run=/tmp/pharmacy-site
 mkdir -p "$run"
-export MONO_IOMAP=all
 
 as_postgres() { (cd / && runuser -u postgres -- psql -qtAc "$1"); }
 

@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 ' Runs against the site that `bash run.sh test` serves at http://127.0.0.1:8080/.
 Public Class PageTests
     Private Const Site As String = "http://127.0.0.1:8080/"
@@ -45,9 +43,10 @@ Public Class PageTests
             stock.Add("B-EDGE", 30)
             stock.Add("B-LATE", 31)
 
-            Dim rowsShown = Rows(SignIn(stock.Outlet, "Ward Outlet"))
+            Dim page = SignIn(stock.Outlet, "Ward Outlet")
+            Dim rowsShown = Rows(page)
 
-            Assert.Equal({"B-PAST", "B-TODAY", "B-NEXT", "B-EDGE"}, rowsShown.Select(Function(r) Regex.Match(r, "\bB-\w+").Value))
+            Assert.Equal({"B-PAST", "B-TODAY", "B-NEXT", "B-EDGE"}, Batches(page))
             Assert.Contains(Date.Today.AddDays(-1).ToString("dd'/'MM'/'yyyy"), rowsShown(0))
             Assert.Contains(Date.Today.AddDays(30).ToString("dd'/'MM'/'yyyy"), rowsShown(3))
             Assert.Contains("1,200 Tabs", rowsShown(0))
