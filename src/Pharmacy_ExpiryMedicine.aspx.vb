@@ -24,10 +24,8 @@ Partial Public Class Pharmacy_ExpiryMedicine
         If txtdays.Value <> "" Then
             Dim Expirymedicine As DataTable = _PharmacyBLL.GetExpiryMedicine(txtdays.Value, Session("PHCode"))
             Dim sb As New StringBuilder
-            If Expirymedicine.Rows.Count > 0 Then
-                rptexpirymedicine.DataSource = Expirymedicine
-                rptexpirymedicine.DataBind()
-            End If
+            rptexpirymedicine.DataSource = Expirymedicine
+            rptexpirymedicine.DataBind()
         End If
     End Sub
     Protected Function checkExpired(ByVal expDate As String) As String

@@ -55,13 +55,14 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub J2AndJ3ShowRefreshesForTheDaysGivenAndDoesNothingWhenEmpty()
+    Public Sub J2AndJ3ShowRefreshesForTheDaysGivenEvenWhenNoneExpireAndDoesNothingWhenEmpty()
         Using stock As New StockRows()
             stock.Add("B-SOON", 3)
             stock.Add("B-LATER", 20)
             Dim page = SignIn(stock.Outlet, "Ward Outlet")
 
             Assert.Equal({"B-SOON"}, Batches(Show(page, "5")))
+            Assert.Empty(Batches(Show(page, "2")))
             Assert.Equal({"B-SOON", "B-LATER"}, Batches(Show(page, "")))
         End Using
     End Sub
