@@ -35,7 +35,7 @@ Public Class PageTests
     End Function
 
     <Fact>
-    Public Sub J1FirstLoadListsTheOutletsBatchesForThirtyDaysAndMarksExpiredOnes()
+    Public Sub FirstLoadListsTheOutletsBatchesForThirtyDaysAndMarksExpiredOnes()
         Using stock As New StockRows()
             stock.Add("B-PAST", -1, 1200)
             stock.Add("B-TODAY", 0)
@@ -55,7 +55,7 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub J2AndJ3ShowRefreshesForTheDaysGivenEvenWhenNoneExpireAndDoesNothingWhenEmpty()
+    Public Sub ShowRefreshesForTheDaysGivenEvenWhenNoneExpireAndDoesNothingWhenEmpty()
         Using stock As New StockRows()
             stock.Add("B-SOON", 3)
             stock.Add("B-LATER", 20)
@@ -68,14 +68,14 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub J4ThePageShowsTheOutletName()
+    Public Sub ThePageShowsTheOutletName()
         Using stock As New StockRows()
             Assert.Contains("<b id=""OutletName"">Casualty Pharmacy</b>", SignIn(stock.Outlet, "Casualty Pharmacy"))
         End Using
     End Sub
 
     <Fact>
-    Public Sub J7WithoutSignInThePageSendsTheBrowserToLogin()
+    Public Sub WithoutSignInThePageSendsTheBrowserToLogin()
         Using plain As New HttpClient(New HttpClientHandler With {.AllowAutoRedirect = False})
             Dim response = plain.GetAsync(Page).Result
             Assert.Equal(Net.HttpStatusCode.Found, response.StatusCode)
