@@ -1,5 +1,4 @@
 Imports System.Data
-Imports System.Text
 Imports Cylaza.Mediware.CAS.Domain
 Partial Public Class Pharmacy_ExpiryMedicine
     Inherits System.Web.UI.Page
@@ -23,13 +22,11 @@ Partial Public Class Pharmacy_ExpiryMedicine
     Protected Sub btnShow_ServerClick(sender As Object, e As EventArgs) Handles btnShow.ServerClick
         If txtdays.Value <> "" Then
             Dim Expirymedicine As DataTable = _PharmacyBLL.GetExpiryMedicine(txtdays.Value, Session("PHCode"))
-            Dim sb As New StringBuilder
             rptexpirymedicine.DataSource = Expirymedicine
             rptexpirymedicine.DataBind()
         End If
     End Sub
     Protected Function checkExpired(ByVal expDate As String) As String
-        Dim genfunc As New GenFunction()
         Dim Date1 As Date
         ' expDate is read as dd/MM/yyyy, so the bound text must use that format.
         genfunc.ConvertToDate(expDate, Date1, "dd/MM/yyyy")
