@@ -166,6 +166,8 @@ Public Class pharmacy_expirymedicine_aspx
         __ctrl.TemplateControl = Me
         __ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control3))
         __ctrl.ID = "Updatepanel_Master1"
+        ' Through CObj, TryCast checks at run time: Mono's UpdatePanel takes no attributes, so there
+        ' the style is skipped.
         TryCast(CObj(__ctrl), IAttributeAccessor)?.SetAttribute("style", "margin-top: 4px;")
         Return __ctrl
     End Function
